@@ -16,6 +16,9 @@ Public Class Form1
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' Mono scales the form to its own font and then moves the right-anchored Go buttons off
+        ' their tab pages; the designed sizes fit.
+        AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 
     End Sub
 
