@@ -83,8 +83,12 @@ Public Class Form1
         QueryXPath_ConnectionString.Text = NwConnectionString
         QueryXPath_CommandText.Text = "Emp[@EmployeeID >3]"
 
-        ' Load the customer combo box with data
-        ClientSide_CustomersList.DataSource = LoadCustomers()
+        ' Load the customer combo box with data; without a server the form still opens and shows why.
+        Try
+            ClientSide_CustomersList.DataSource = LoadCustomers()
+        Catch ex As Exception
+            appStatusBar.Text = ex.Message
+        End Try
         ' ValueMember makes SelectedValue the CustomerID that ClientSide_ButtonGo_Click passes as
         ' the query parameter.
         ClientSide_CustomersList.DisplayMember = "ContactName"
@@ -105,7 +109,7 @@ Public Class Form1
 
         appStatusBar.Text = "Fetching data..."
 
-        ' Only this handler catches failures, and it shows them in the status bar.
+        ' Failures show in the status bar.
         Try
             Dim stm As Stream
             Dim ds As DataSet
@@ -151,23 +155,28 @@ Public Class Form1
         appStatusBar.Text = "Fetching data..."
         ' The stream is read by exactly one branch below, so the result is either saved or shown,
         ' never both.
-        Dim stm As Stream = cmd.ExecuteStream()
+        Try
+            Dim stm As Stream = cmd.ExecuteStream()
 
-        ' Dispay the results
+            ' Dispay the results
 
-        If Query_SaveToFile.Checked Then
-            ' Dimiss datagrid and display
-            Query_DataGrid.DataSource = Nothing
-            SaveToSampleXml(stm)
-            appStatusBar.Text = "Saved to file: sample.xml"
-        Else
+            If Query_SaveToFile.Checked Then
+                ' Dimiss datagrid and display
+                Query_DataGrid.DataSource = Nothing
+                SaveToSampleXml(stm)
+                appStatusBar.Text = "Saved to file: sample.xml"
+            Else
 
-            Dim ds As DataSet = SaveToDataSet(stm)
+                Dim ds As DataSet = SaveToDataSet(stm)
 
-            ' Dispay data
-            Query_DataGrid.DataSource = ds.Tables(0)
-            appStatusBar.Text = "Saved to table: " & ds.Tables(0).TableName
-        End If
+                ' Dispay data
+                Query_DataGrid.DataSource = ds.Tables(0)
+                appStatusBar.Text = "Saved to table: " & ds.Tables(0).TableName
+            End If
+        Catch ex As Exception
+
+            appStatusBar.Text = ex.Message
+        End Try
 
     End Sub
 
@@ -193,26 +202,34 @@ Public Class Form1
         appStatusBar.Text = "Fetching data for customer: " & param.Value
 
 
-        Dim stm As Stream = cmd.ExecuteStream()
+        Try
+            Dim stm As Stream = cmd.ExecuteStream()
 
-        ' Dispay the results
+            ' Dispay the results
 
-        If ClientSide_SaveToFile.Checked Then
-            ClientSide_DataGrid.DataSource = Nothing
-            SaveToSampleXml(stm)
-            appStatusBar.Text = "Saved to file: sample.xml"
-        Else
+            If ClientSide_SaveToFile.Checked Then
+                ClientSide_DataGrid.DataSource = Nothing
+                SaveToSampleXml(stm)
+                appStatusBar.Text = "Saved to file: sample.xml"
+            Else
 
-            Dim ds As DataSet
-            ' Throw data in a DataSet here. Note that you can manipulate the data in the stream
-            ' just like any other stream since in this case the XML data is on the client side.
-            ds = New DataSet()
-            ds.ReadXml(stm)
-            stm.Close()
+                Dim ds As DataSet
+                ' Throw data in a DataSet here. Note that you can manipulate the data in the stream
+                ' just like any other stream since in this case the XML data is on the client side.
+                ds = New DataSet()
+                ds.ReadXml(stm)
+                stm.Close()
+                ' A customer without orders gives only the root element, from which ReadXml infers no
+                ' table, so an empty one stands for the orders.
+                If ds.Tables.Count = 0 Then ds.Tables.Add("orders")
 
-            ClientSide_DataGrid.DataSource = ds.Tables(0)
-            appStatusBar.Text = ds.Tables(0).Rows.Count & " order(s) found for " & CustomerName & "  (" & param.Value & ")"
-        End If
+                ClientSide_DataGrid.DataSource = ds.Tables(0)
+                appStatusBar.Text = ds.Tables(0).Rows.Count & " order(s) found for " & CustomerName & "  (" & param.Value & ")"
+            End If
+        Catch ex As Exception
+
+            appStatusBar.Text = ex.Message
+        End Try
 
     End Sub
 

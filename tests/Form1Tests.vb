@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports System.Xml
 Imports Xunit
@@ -65,9 +64,9 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub QueryThatTheServerRejectsRaisesItsMessage()
+    Public Sub QueryThatTheServerRejectsShowsItsMessage()
         Find(Of TextBox)("Query_CommandText").Text = "SELECT salary FROM employees FOR XML AUTO"
-        Assert.Contains("no such column: salary", Assert.Throws(Of SqlException)(Sub() Go(0, "Query_ButtonGo")).Message)
+        Assert.Contains("no such column: salary", Go(0, "Query_ButtonGo"))
         Find(Of TextBox)("Query_CommandText").Text = "SELECT firstName FROM employees FOR XML AUTO"
         Assert.Equal("Saved to table: employees", Go(0, "Query_ButtonGo"))
     End Sub
@@ -89,6 +88,10 @@ Public Class Form1Tests
         Find(Of ComboBox)("ClientSide_CustomersList").SelectedValue = "ANATR"
         Assert.Equal("2 order(s) found for Ana Trujillo  (ANATR)", Go(2, "ClientSide_ButtonGo"))
         Assert.Equal({"10308", "10625"}, Column("ClientSide_DataGrid", "orderid"))
+
+        Find(Of ComboBox)("ClientSide_CustomersList").SelectedValue = "BERGS"
+        Assert.Equal("0 order(s) found for Christina Berglund  (BERGS)", Go(2, "ClientSide_ButtonGo"))
+        Assert.Empty(Column("ClientSide_DataGrid", "orderid"))
     End Sub
 
     <Fact>
