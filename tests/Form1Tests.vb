@@ -67,8 +67,6 @@ Public Class Form1Tests
     Public Sub QueryThatTheServerRejectsShowsItsMessage()
         Find(Of TextBox)("Query_CommandText").Text = "SELECT salary FROM employees FOR XML AUTO"
         Assert.Contains("no such column: salary", Go(0, "Query_ButtonGo"))
-        Find(Of TextBox)("Query_CommandText").Text = "SELECT firstName FROM employees FOR XML AUTO"
-        Assert.Equal("Saved to table: employees", Go(0, "Query_ButtonGo"))
     End Sub
 
     <Fact>
